@@ -7,6 +7,7 @@ Partial Class frmReminds
 	End Sub
 	Friend WithEvents colStatus As System.Windows.Forms.DataGridTextBoxColumn
 	Friend WithEvents mnuDeleteSent As System.Windows.Forms.MenuItem
+	Friend WithEvents mnuPreferences As System.Windows.Forms.MenuItem
 
 	'Required by the Windows Form Designer
 	Private components As System.ComponentModel.IContainer
@@ -34,6 +35,7 @@ Partial Class frmReminds
 		Me.MainMenu1 = New System.Windows.Forms.MainMenu
 		Me.MenuItem1 = New System.Windows.Forms.MenuItem
 		Me.mnuDeleteSent = New System.Windows.Forms.MenuItem
+		Me.mnuPreferences = New System.Windows.Forms.MenuItem
 		Me.colStatus = New System.Windows.Forms.DataGridTextBoxColumn
 		Me.gridReminds.Size = New System.Drawing.Size(240, 232)
 		Me.gridReminds.TableStyles.Add(Me.styleReminds)
@@ -64,8 +66,10 @@ Partial Class frmReminds
 		Me.btnCancel.Text = "Cancel Reminder"
 		Me.MainMenu1.MenuItems.Add(Me.MenuItem1)
 		Me.MenuItem1.MenuItems.Add(Me.mnuDeleteSent)
+		Me.MenuItem1.MenuItems.Add(Me.mnuPreferences)
 		Me.MenuItem1.Text = "Tools"
 		Me.mnuDeleteSent.Text = "Delete Sent"
+		Me.mnuPreferences.Text = "Preferences"
 		Me.colStatus.HeaderText = "Status"
 		Me.colStatus.MappingName = "Status"
 		Me.colStatus.NullText = "(null)"

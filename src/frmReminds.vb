@@ -45,8 +45,9 @@ Public Class frmReminds
 	End Sub
 
 	Private Sub btnCancel_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnCancel.Click
-		' CurrentRowIndex is -1 when the grid has no current row, as with an empty list.
-		If gridReminds.CurrentRowIndex < 0 Then
+		' The grid has no current row when CurrentRowIndex is -1, or when it stands on the grid's
+		' new-row line past the list's rows, as with an empty list.
+		If gridReminds.CurrentRowIndex < 0 Or gridReminds.CurrentRowIndex >= dsReminds.Tables("REMINDS").Rows.Count Then
 			MsgBox("Please select a row to delete.", MsgBoxStyle.Exclamation)
 			Exit Sub
 		End If
@@ -56,5 +57,12 @@ Public Class frmReminds
 		dsReminds.Tables("REMINDS").Rows.RemoveAt(gridReminds.CurrentRowIndex)
 
 		SaveRemindsXML()
+	End Sub
+
+	Private Sub mnuPreferences_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuPreferences.Click
+		Dim frm As New frmPerference
+
+		frm.ShowDialog()
+		frm.Dispose()
 	End Sub
 End Class
