@@ -131,7 +131,7 @@ Module modCommon
     Public AutoLoadKeypad As Boolean = True
 
     Public Sub SaveRemindsXML()
-        Dim fs As New System.Xml.XmlTextWriter(cDBPath, System.Text.Encoding.ASCII)
+        Dim fs As New System.Xml.XmlTextWriter(cDBPath, System.Text.Encoding.UTF8)
 
         ' The schema is written with the data so that LoadExistingDB can rebuild the tables with
         ' ReadSchema.

@@ -59,7 +59,7 @@ Public MustInherit Class ProgramTest
     Protected Shared Sub SaveReminds(ByVal ParamArray rows()() As String)
         CreateRemindsXML()
         For i As Integer = 0 To rows.Length - 1
-            dsReminds.Tables(gREMINDS).Rows.Add(CStr(i + 1), "2026-12-15 10:00", rows(i)(0), "Meet at " & i, rows(i)(1))
+            dsReminds.Tables(gREMINDS).Rows.Add(CStr(i + 1), "2026-12-15 10:00", rows(i)(0), "Café at " & i, rows(i)(1))
         Next
         SaveRemindsXML()
     End Sub

@@ -20,7 +20,7 @@ Public Class RemindsTests
         Using frm As frmReminds = ShowReminds()
             Assert.Equal({"S/N", "Date/Time", "Phones", "Message", "Status"},
                          frm.gridReminds.TableStyles(gREMINDS).GridColumnStyles.Cast(Of DataGridColumnStyle)().Select(Function(c) c.HeaderText))
-            Assert.Equal({"2", "2026-12-15 10:00", "98765432", "Meet at 1", gSent},
+            Assert.Equal({"2", "2026-12-15 10:00", "98765432", "Café at 1", gSent},
                          Enumerable.Range(0, 5).Select(Function(col) CStr(frm.gridReminds(1, col))))
             Assert.False(frm.btnCancel.Enabled)
         End Using
