@@ -26,8 +26,8 @@ Public Class frmReminds
 
 		' Select returns an array of the matching rows, so removing them from the table does not
 		' disturb this loop.
-		For Each dRow In dsReminds.Tables("REMINDS").Select("Status = 'SENT'")
-			dsReminds.Tables("REMINDS").Rows.Remove(dRow)
+		For Each dRow In dsReminds.Tables(gREMINDS).Select(gStatus & " = '" & gSent & "'")
+			dsReminds.Tables(gREMINDS).Rows.Remove(dRow)
 		Next
 
 		SaveRemindsXML()
@@ -47,14 +47,14 @@ Public Class frmReminds
 	Private Sub btnCancel_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnCancel.Click
 		' The grid has no current row when CurrentRowIndex is -1, or when it stands on the grid's
 		' new-row line past the list's rows, as with an empty list.
-		If gridReminds.CurrentRowIndex < 0 Or gridReminds.CurrentRowIndex >= dsReminds.Tables("REMINDS").Rows.Count Then
+		If gridReminds.CurrentRowIndex < 0 Or gridReminds.CurrentRowIndex >= dsReminds.Tables(gREMINDS).Rows.Count Then
 			MsgBox("Please select a row to delete.", MsgBoxStyle.Exclamation)
 			Exit Sub
 		End If
 
 		If MsgBox("Are you sure to deleted current row?", MsgBoxStyle.YesNo Or MsgBoxStyle.Question) = MsgBoxResult.No Then Exit Sub
 
-		dsReminds.Tables("REMINDS").Rows.RemoveAt(gridReminds.CurrentRowIndex)
+		dsReminds.Tables(gREMINDS).Rows.RemoveAt(gridReminds.CurrentRowIndex)
 
 		SaveRemindsXML()
 	End Sub

@@ -12,7 +12,7 @@ Public Class frmSplash
 
 	Private Sub frmSplash_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
 		Timer1.Enabled = True
-		lblVersion.Text = "Version 0.1.0"
+		lblVersion.Text = "Version " & c_ApplicationVersion
 	End Sub
 
 	Private Sub frmSplash_Closed(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Closed
