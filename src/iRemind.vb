@@ -153,7 +153,6 @@ Module modCommon
     Public Function LoadXMLFile() As Boolean
         Dim elemName As String
         Dim configReader As XmlTextReader
-        Dim valueread As String
         Dim devicekey As String
 
         configReader = New XmlTextReader(cConfigPath)
@@ -176,8 +175,7 @@ Module modCommon
                     If configReader.HasAttributes Then
                         Country = configReader.GetAttribute(attrCountryName)
                     End If
-                    valueread = configReader.ReadString().Trim()
-                    CountryCode = valueread
+                    CountryCode = configReader.ReadString().Trim()
 
                 Case elemSerialKey
                     configReader.MoveToAttribute(attrSerialKey)
